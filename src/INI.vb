@@ -8,8 +8,8 @@ Public Module Ini
     ''' </summary>
     Public INI_FILE As String = "vprocket.ini"
 
-    Private Declare Auto Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileString" (<MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpAppName As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Integer, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpFileName As String) As Integer
-    Private Declare Auto Function WritePrivateProfileString Lib "kernel32.dll" (<MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpAppName As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByVal lpFileName As String) As Integer
+    Private Declare Auto Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileString" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Private Declare Auto Function WritePrivateProfileString Lib "kernel32.dll" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 
     '------------------------------------------------------------------------------------------
     ' Function     : getIniString()

@@ -82,6 +82,7 @@ Partial Class frmSetup
         Me.txtVpxScr = New System.Windows.Forms.TextBox()
         Me.chkClose = New System.Windows.Forms.CheckBox()
         Me.chkSound = New System.Windows.Forms.CheckBox()
+        Me.btnSearch = New System.Windows.Forms.Button()
         CType(Me.picLink, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.numFont, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picFont, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -617,11 +618,22 @@ Partial Class frmSetup
         Me.chkSound.Text = "Play sound at start"
         Me.chkSound.UseVisualStyleBackColor = True
         '
+        'btnSearch
+        '
+        Me.btnSearch.Location = New System.Drawing.Point(460, 305)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(104, 27)
+        Me.btnSearch.TabIndex = 58
+        Me.btnSearch.Text = "Auto Search"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        AddHandler Me.btnSearch.Click, AddressOf Me.BtnSearchClick
+        '
         'frmSetup
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(748, 425)
+        Me.Controls.Add(Me.btnSearch)
         Me.Controls.Add(Me.chkSound)
         Me.Controls.Add(Me.chkClose)
         Me.Controls.Add(Me.label19)
@@ -695,6 +707,7 @@ Partial Class frmSetup
         Me.PerformLayout()
 
     End Sub
+    Private btnSearch As System.Windows.Forms.Button
     Private picLogo As System.Windows.Forms.PictureBox
     Private chkShell As System.Windows.Forms.CheckBox
     Private chkKeys As System.Windows.Forms.CheckBox

@@ -247,9 +247,42 @@ Partial Public Class frmSetup
         Dim answer As New MsgBoxResult
         answer = MsgBox("Are you sure? This can take a significative amount of time...", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Auto Search")
         If answer = MsgBoxResult.Yes Then
-           
+            Dim roots As New List(Of String)
+            For Each drive As DriveInfo In DriveInfo.GetDrives()
+                If drive.IsReady And drive.DriveType = DriveType.Fixed Then roots.Add(drive.RootDirectory.FullName)
+            Next
+            SearchExecutables(roots.ToArray())
         End If
         
+    End Sub
+    ''' <summary>
+    ''' Searches the folders and all folders below them, passing over links and folders that can't be
+    ''' read, for the three executables. The first of each that is found fills its row as
+    ''' BtnfpExeClick does after a file is picked; rows with nothing found keep what they had.
+    ''' </summary>
+    Sub SearchExecutables(ByVal ParamArray folders As String())
+        Dim names As String() = {"Future Pinball.exe", "VPinball.exe", "VPinballX.exe"}
+        Dim exeBoxes As TextBox() = {txtFpExe, txtvpExe, txtVpxExe}
+        Dim tableBoxes As TextBox() = {txtfpTables, txtvpTables, txtVpxTables}
+        Dim found(2) As Boolean
+        Dim todo As New Queue(Of String)(folders)
+        Dim i As Integer
+        Do While todo.Count > 0 And Not (found(0) And found(1) And found(2))
+            Dim folder As String = todo.Dequeue()
+            Try
+                For i = 0 To 2
+                    If Not found(i) And File.Exists(Path.Combine(folder, names(i))) Then
+                        found(i) = True
+                        exeBoxes(i).Text = Path.Combine(folder, names(i))
+                        tableBoxes(i).Text = addSlash(folder) & "tables\"
+                    End If
+                Next
+                For Each subFolder As DirectoryInfo In New DirectoryInfo(folder).GetDirectories()
+                    If (subFolder.Attributes And FileAttributes.ReparsePoint) = 0 Then todo.Enqueue(subFolder.FullName)
+                Next
+            Catch
+            End Try
+        Loop
     End Sub
     Sub CmbFontSelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Matches the first combo entry added in load; pfc.Families(0) is the font loaded from

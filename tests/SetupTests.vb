@@ -69,6 +69,7 @@ Public Class SetupTests
             Ctl(Of Button)(setup, "btnFpScr").PerformClick()
             Assert.Equal("kept", Box(setup, "txtFpScr").Text)
         End Using
+        Directory.Delete(dir, True)
     End Sub
 
     <Fact>
@@ -159,6 +160,34 @@ Public Class SetupTests
         Assert.True(setup.IsDisposed)
         Assert.Equal(before, File.ReadAllText(ini))
         Assert.Equal("/txtVpxAlt", Progs(2).Alt)
+    End Sub
+
+    <Fact>
+    Sub AutoSearchAsksFirstThenFillsTheRowsOfTheExecutablesFound()
+        Dim dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim exes As String() = {Path.Combine(dir, "fp", "Future Pinball.exe"), Path.Combine(dir, "a", "vp", "VPinball.exe"), Path.Combine(dir, "VPinballX.exe")}
+        For Each exe As String In exes
+            Directory.CreateDirectory(Path.GetDirectoryName(exe))
+            File.WriteAllText(exe, "")
+        Next
+        Using setup As frmSetup = OpenSetup(Path.GetTempFileName())
+            Dim asked As String = Nothing
+            WhenShown(Sub(box)
+                          asked = MessageText(box)
+                          ClickButton(box, "No")
+                      End Sub)
+            Ctl(Of Button)(setup, "btnSearch").PerformClick()
+            Assert.StartsWith("Are you sure?", asked)
+            Assert.Equal("?", Box(setup, "txtFpExe").Text)
+
+            Box(setup, "txtVpxTables").Text = "kept"
+            File.Delete(exes(2))
+            setup.SearchExecutables(dir)
+            Assert.Equal({exes(0), Path.GetDirectoryName(exes(0)) & "\tables\"}, {Box(setup, "txtFpExe").Text, Box(setup, "txtfpTables").Text})
+            Assert.Equal({exes(1), Path.GetDirectoryName(exes(1)) & "\tables\"}, {Box(setup, "txtvpExe").Text, Box(setup, "txtvpTables").Text})
+            Assert.Equal({"?", "kept"}, {Box(setup, "txtVpxExe").Text, Box(setup, "txtVpxTables").Text})
+        End Using
+        Directory.Delete(dir, True)
     End Sub
 
 End Class

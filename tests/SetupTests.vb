@@ -49,10 +49,13 @@ Public Class SetupTests
         File.WriteAllText(exe, "")
         File.WriteAllText(alt, "")
         Using setup As frmSetup = OpenSetup(Path.GetTempFileName())
-            WhenShown(PickFile(exe))
-            Ctl(Of Button)(setup, "btnfpExe").PerformClick()
-            Assert.Equal(exe, Box(setup, "txtFpExe").Text)
-            Assert.Equal(dir & "\tables\", Box(setup, "txtfpTables").Text)
+            For Each row As String() In {({"btnfpExe", "txtFpExe", "txtfpTables"}), ({"btnvpExe", "txtvpExe", "txtvpTables"}),
+                                         ({"btnVpxExe", "txtVpxExe", "txtVpxTables"})}
+                WhenShown(PickFile(exe))
+                Ctl(Of Button)(setup, row(0)).PerformClick()
+                Assert.Equal({exe, dir & "\tables\"}, {Box(setup, row(1)).Text, Box(setup, row(2)).Text})
+                Box(setup, row(2)).Text = ""
+            Next
 
             WhenShown(PickFile(alt))
             Ctl(Of Button)(setup, "btnvpAlt").PerformClick()

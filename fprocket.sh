@@ -3,7 +3,7 @@
 # starts it under Mono: ./fprocket.sh. With "test", builds and runs the tests instead.
 set -euo pipefail
 cd "$(dirname "$0")"
-packages="mono-runtime mono-devel libmono-system-windows-forms4.0-cil libmono-system-xml-linq4.0-cil xvfb"
+packages="mono-runtime mono-devel libmono-system-windows-forms4.0-cil libmono-system-xml-linq4.0-cil xvfb xauth fonts-dejavu-core"
 dpkg -s $packages >/dev/null 2>&1 || { apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y $packages; }
 # Windows always has the Winlogon key that the Shell option writes to; Mono's registry starts without it.
 mkdir -p "$HOME/.mono/registry/CurrentUser/software/microsoft/windows nt/currentversion/winlogon"

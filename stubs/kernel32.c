@@ -86,7 +86,7 @@ static int find_key(const char *text, const char *app, const char *key,
 int GetPrivateProfileString(const char *app, const char *key, const char *def,
                             char *out, int size, const char *file)
 {
-    char path[4096], *text = NULL;
+    char path[4096], *text, *line = NULL;
     const char *start, *end, *value = def ? def : "";
     int n;
     if (size <= 0)
@@ -95,13 +95,11 @@ int GetPrivateProfileString(const char *app, const char *key, const char *def,
     text = read_all(path);
     if (find_key(text, app, key, &start, &end)) {
         const char *eol = strchr(start, '\n');
-        char *line = strndup(start, eol ? (size_t)(eol - start) : strlen(start));
+        line = strndup(start, eol ? (size_t)(eol - start) : strlen(start));
         value = trim(strchr(line, '=') + 1);
-        n = snprintf(out, size, "%s", value);
-        free(line);
-    } else {
-        n = snprintf(out, size, "%s", value);
     }
+    n = snprintf(out, size, "%s", value);
+    free(line);
     free(text);
     return n < size ? n : size - 1;
 }

@@ -32,6 +32,11 @@ Friend Module Dialogs
         Throw New ArgumentException("no button " & text & " in " & dialog.Text)
     End Sub
 
+    ''' <summary>Clicks a control that has no PerformClick, such as a label.</summary>
+    Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Picks a file in an open-file dialog.</summary>
     Function PickFile(ByVal path As String) As Action(Of Form)
         Return Sub(d)
@@ -48,7 +53,7 @@ Friend Module Dialogs
                    Dim swatches As Control = d.Controls.OfType(Of Control)().First(Function(c) c.GetType().Name = "BaseColorControl")
                    Dim swatch As Control = swatches.Controls.OfType(Of Control)().First(
                        Function(c) colour.Equals(c.GetType().GetField("internalcolor", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(c)))
-                   GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                   Click(swatch)
                    ClickButton(d, "OK")
                End Sub
     End Function

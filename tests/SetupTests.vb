@@ -87,7 +87,7 @@ Public Class SetupTests
 
             Dim swatch As Label = Ctl(Of Label)(setup, "lblSetBack")
             WhenShown(PickColour(Color.White))
-            swatch.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+            Click(swatch)
             Assert.Equal(Color.White.ToArgb, swatch.BackColor.ToArgb)
             Assert.Equal(Color.White.ToArgb, back.ForeColor.ToArgb)
             Assert.Equal(Color.Yellow.ToArgb, top.ForeColor.ToArgb)

@@ -244,7 +244,7 @@ Partial Public Class frmSetup
         End With
     End Sub
     Sub BtnSearchClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim answer As New MsgBoxResult
+        Dim answer As MsgBoxResult
         answer = MsgBox("Are you sure? This can take a significative amount of time...", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Auto Search")
         If answer = MsgBoxResult.Yes Then
             Dim roots As New List(Of String)

@@ -94,8 +94,7 @@ int GetPrivateProfileString(const char *app, const char *key, const char *def,
     ini_path(file, path, sizeof path);
     text = read_all(path);
     if (find_key(text, app, key, &start, &end)) {
-        const char *eol = strchr(start, '\n');
-        line = strndup(start, eol ? (size_t)(eol - start) : strlen(start));
+        line = strndup(start, end - start);
         value = trim(strchr(line, '=') + 1);
     }
     n = snprintf(out, size, "%s", value);
@@ -120,11 +119,10 @@ int WritePrivateProfileString(const char *app, const char *key, const char *valu
         return 0;
     }
     if (found) {
-        const char *eol = strchr(start, '\n');
         fwrite(text, 1, start - text, f);
         if (value)
             fprintf(f, "%s=%s\r\n", key, value);
-        fputs(eol ? eol + 1 : "", f);
+        fputs(end, f);
     } else if (end) {
         fwrite(text, 1, end - text, f);
         if (end > text && end[-1] != '\n')
